@@ -68,7 +68,7 @@ Friend NotInheritable Class RijndaelCipher
 
 		sym_key = New RijndaelManaged()
 		sym_key.Mode = CipherMode.ECB
-		sym_key.Padding = PaddingMode.None
+		sym_key.Padding = PaddingMode.PKCS7
 
 		Dim byte_count As Integer
 		Dim decryptor As ICryptoTransform = sym_key.CreateDecryptor(key_bytes, Nothing)
